@@ -780,6 +780,21 @@ Public Class IEModule
         End Try
 
     End Function
+    ''' <summary>
+    ''' Sets strLinkText to the text of the link at the pointer position that the mouse events keep,
+    ''' or "" where there is none.
+    ''' </summary>
+    Private Sub GetMouseOverLink()
+        strLinkText = ""
+        Try
+            Dim HTMLDoc As Object = Me.HTMLDocument
+            Dim objElement = HTMLDoc.elementFromPoint(intClientX, intClientY)
+            If objElement IsNot Nothing AndAlso UCase(objElement.tagName.ToString) = "A" Then
+                strLinkText = objElement.innerText.ToString
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
     Private Sub objMenuItemAdv_OnClick(ByVal sender As Object, ByVal eventObject As Object) Handles objMenuItemAdv.OnClick
         LaunchSearchForm(0)
     End Sub
