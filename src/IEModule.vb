@@ -432,7 +432,7 @@ Public Class IEModule
             If InStr(strAppData, "Roaming", CompareMethod.Text) > 0 Then
                 strAppData = Replace(strAppData, "Roaming", "LocalLow", , , CompareMethod.Text)
             End If
-            strAppData = strAppData & "\DALTETEC Development Ltd\MelriVik\"
+            strAppData = IO.Path.GetFullPath(strAppData & "\DALTETEC Development Ltd\MelriVik\")
             Dim strImageSource As String
             Dim strProviderImage As String
             cmProviders = New OleDbCommand
