@@ -54,7 +54,15 @@ Namespace AddinExpress.IE
             Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(RegistryKey)
                 For Each name As String In key.GetValueNames()
                     Dim path As String = CStr(key.GetValue(name))
-                    If IO.File.Exists(path) Then types.Add(Reflection.Assembly.LoadFrom(path).GetType(name, True))
+                    If Not IO.File.Exists(path) Then Continue For
+                    ' The module's own references are found beside it, as the browser loads it from there.
+                    Dim folder As String = IO.Path.GetDirectoryName(path)
+                    AddHandler AppDomain.CurrentDomain.AssemblyResolve,
+                        Function(sender, e)
+                            Dim file As String = IO.Path.Combine(folder, New Reflection.AssemblyName(e.Name).Name & ".dll")
+                            Return If(IO.File.Exists(file), Reflection.Assembly.LoadFrom(file), Nothing)
+                        End Function
+                    types.Add(Reflection.Assembly.LoadFrom(path).GetType(name, True))
                 Next
             End Using
             Return types

@@ -13,6 +13,4 @@ cp "$root/src/Data/earth_view.png" "$data/"
 export MONO_IOMAP=all
 # installutil reads an argument that starts with / as an option, so the path is relative.
 (cd "$bin" && MONO_PATH="$bin" mono /usr/lib/mono/4.5/installutil.exe MelriVik.dll)
-if [ -f "$root/stubs/IEHost/bin/Debug/net48/IEHost.exe" ]; then
-    mono "$root/stubs/IEHost/bin/Debug/net48/IEHost.exe" --register "$bin/MelriVik.dll"
-fi
+mono "$root/stubs/IEHost/bin/Debug/net48/IEHost.exe" --register "$bin/MelriVik.dll"
