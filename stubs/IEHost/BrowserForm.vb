@@ -195,7 +195,9 @@ Public Class PageSelection
         _text = text
     End Sub
 
+    ''' <summary>As in IE when the selection is of type None (a right-click over a link), there is no range.</summary>
     Public Function createRange() As PageRange
+        If _text = "" Then Throw New InvalidOperationException("The selection is empty.")
         Return New PageRange With {.text = _text}
     End Function
 End Class
