@@ -1497,6 +1497,14 @@ Public Class IEModule
     End Sub
 
     ''' <summary>
+    ''' Mono's checkbox cell toggles without raising the dirty event above, so a clicked tick is
+    ''' committed here as well, which raises CellValueChanged at once.
+    ''' </summary>
+    Private Sub objDataGrid_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles objDataGrid.CellContentClick
+        objDataGrid.EndEdit()
+    End Sub
+
+    ''' <summary>
     ''' Closing the tab also releases the form's registration, so a new form can be opened.
     ''' </summary>
     Private Sub IEModule_OnTabClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.OnTabClosed
