@@ -50,6 +50,11 @@ Public Class BrowserTests
                 Assert.Equal(pair.Item2, window.tabMelriVikAdv.SelectedIndex)
                 window.btnClose.PerformClick()
             Next
+
+            bar.btnMelriVikOptions.GetType().GetMethod("OnMouseHover", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar.btnMelriVikOptions, {EventArgs.Empty})
+            Assert.Equal(FlatStyle.Popup, bar.btnMelriVikOptions.FlatStyle)
+            bar.btnMelriVikOptions.GetType().GetMethod("OnMouseLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar.btnMelriVikOptions, {EventArgs.Empty})
+            Assert.Equal(FlatStyle.Flat, bar.btnMelriVikOptions.FlatStyle)
         End Using
     End Sub
 
