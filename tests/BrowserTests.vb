@@ -51,9 +51,9 @@ Public Class BrowserTests
                 window.btnClose.PerformClick()
             Next
 
-            bar.btnMelriVikOptions.GetType().GetMethod("OnMouseHover", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar.btnMelriVikOptions, {EventArgs.Empty})
+            TestHost.Raise(bar.btnMelriVikOptions, "OnMouseHover", EventArgs.Empty)
             Assert.Equal(FlatStyle.Popup, bar.btnMelriVikOptions.FlatStyle)
-            bar.btnMelriVikOptions.GetType().GetMethod("OnMouseLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(bar.btnMelriVikOptions, {EventArgs.Empty})
+            TestHost.Raise(bar.btnMelriVikOptions, "OnMouseLeave", EventArgs.Empty)
             Assert.Equal(FlatStyle.Flat, bar.btnMelriVikOptions.FlatStyle)
         End Using
     End Sub

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports IEHost
 
 ''' <summary>Jobs 7 to 12: the options window, opened through IEModule as the browser stand-in joins it.</summary>
@@ -6,11 +5,6 @@ Imports IEHost
 Public Class OptionsTests
 
     Public Sub New(ByVal service As UpdateServiceFixture)
-    End Sub
-
-    ''' <summary>Calls a control's protected On... method, as a user's click or focus change does.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
     Private Shared Function Options(ByVal host As TestHost, ByVal tab As Integer) As frmMultiSearch
@@ -112,10 +106,10 @@ Public Class OptionsTests
             Assert.False(window.chkAllProviders.Checked)
 
             grid.CurrentCell = row("www.lexicon.example").Cells(3)
-            Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(3, grid.CurrentCell.RowIndex))
-            Assert.Equal({"True|10"}, host.Column("SELECT ProviderSelected || '|' || ProviderPosition FROM tblSearchProviders WHERE ProviderName = 'Lexicon'").Select(Function(v) v.Replace("1|", "True|")))
+            TestHost.Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(3, grid.CurrentCell.RowIndex))
+            Assert.Equal({"1|10"}, host.Column("SELECT ProviderSelected || '|' || ProviderPosition FROM tblSearchProviders WHERE ProviderName = 'Lexicon'"))
 
-            Raise(window.chkAllProviders, "OnClick", EventArgs.Empty)
+            TestHost.Raise(window.chkAllProviders, "OnClick", EventArgs.Empty)
             Assert.Equal({"1"}, host.Column("SELECT DISTINCT ProviderSelected + 0 FROM tblSearchProviders"))
             Assert.True(window.chkAllProviders.Checked)
 
@@ -124,7 +118,7 @@ Public Class OptionsTests
             Assert.Equal(9, window.lstvProviders.Items.Count)
 
             window.tabMelriVikAdv.SelectedIndex = 1
-            Raise(window.chkAllProviders, "OnClick", EventArgs.Empty)
+            TestHost.Raise(window.chkAllProviders, "OnClick", EventArgs.Empty)
             Assert.Equal({"0"}, host.Column("SELECT DISTINCT ProviderSelected + 0 FROM tblSearchProviders"))
         End Using
     End Sub
@@ -137,11 +131,11 @@ Public Class OptionsTests
             Assert.True(window.chkToolTip.Checked)
             Assert.Equal("10", window.cmbTopProviders.Text)
 
-            Raise(window.chkToolTip, "OnClick", EventArgs.Empty)
-            Raise(window.chkAutoCloseForm, "OnClick", EventArgs.Empty)
-            Raise(window.chkPromptNewProviders, "OnClick", EventArgs.Empty)
+            TestHost.Raise(window.chkToolTip, "OnClick", EventArgs.Empty)
+            TestHost.Raise(window.chkAutoCloseForm, "OnClick", EventArgs.Empty)
+            TestHost.Raise(window.chkPromptNewProviders, "OnClick", EventArgs.Empty)
             window.cmbTopProviders.Text = "2"
-            Raise(window.cmbTopProviders, "OnLostFocus", EventArgs.Empty)
+            TestHost.Raise(window.cmbTopProviders, "OnLostFocus", EventArgs.Empty)
             window.btnClose.PerformClick()
 
             Assert.Equal({"0|1|1|2"}, host.Column("SELECT (EnableToolTips + 0) || '|' || (CloseForm + 0) || '|' || (PromptNewProviders + 0) || '|' || DisplaySearchProvidersNo FROM tblMelriVikOptions"))
@@ -187,10 +181,10 @@ Public Class OptionsTests
         Using host As New TestHost
             host.StartWithProviders()
             Dim bar As MelriVikToolBar = CType(host.Browser.Toolbars.Single(), MelriVikToolBar)
-            Raise(bar.PictureBox1, "OnClick", EventArgs.Empty)
+            TestHost.Raise(bar.PictureBox1, "OnClick", EventArgs.Empty)
             Dim window As frmMultiSearch = Options(host, 2)
-            Raise(window.imgMelriVik, "OnClick", EventArgs.Empty)
-            Raise(window.lnkSupport, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(window.lnkSupport.Links(0)))
+            TestHost.Raise(window.imgMelriVik, "OnClick", EventArgs.Empty)
+            TestHost.Raise(window.lnkSupport, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(window.lnkSupport.Links(0)))
         End Using
     End Sub
 End Class

@@ -110,6 +110,11 @@ Public Class TestHost
                   End Sub)
     End Sub
 
+    ''' <summary>Calls a control's protected On... method, as a user's click or focus change does.</summary>
+    Public Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
     ''' <summary>Registers the add-on and starts the browser stand-in with the sample page.</summary>
     Public Function StartBrowser(Optional ByVal ieVersion As Integer = 8) As BrowserForm
         CallRegistrationFunctions(GetType(IEModule).Assembly, True)
