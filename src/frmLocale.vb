@@ -34,24 +34,27 @@ Public Class frmLocale
                 "Provider=Microsoft.Jet.OLEDB.4.0;" & _
                 "Data Source=" & DataPath & "\DALTETEC Development Ltd\MelriVik\MelriVik.mdb;" & _
                 "Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
-                    ' If Open throws, the Catch ends the handler, so the form stays open and no
-                    ' copy or link follows.
+                    ' If Open throws, the Catch tells the user and ends the handler, so the form
+                    ' stays open and no copy or link follows.
                     .Open()
                 End With
 
-                If conn.State = ConnectionState.Open Then
-                    With cmd
-                        ' The SQL text ends with "=", so the integer is appended directly. US
-                        ' stores 2 and UK stores 1, giving "UPDATE tblMelriVikOptions SET
-                        ' UserLocale =2" for US.
-                        .CommandText = strSQL & intLocale
-                        .Connection = conn
-                        .ExecuteNonQuery()
-                    End With
-                End If
-                cmd.Dispose()
-                conn.Close()
-                conn.Dispose()
+                Try
+                    If conn.State = ConnectionState.Open Then
+                        With cmd
+                            ' The SQL text ends with "=", so the integer is appended directly. US
+                            ' stores 2 and UK stores 1, giving "UPDATE tblMelriVikOptions SET
+                            ' UserLocale =2" for US.
+                            .CommandText = strSQL & intLocale
+                            .Connection = conn
+                            .ExecuteNonQuery()
+                        End With
+                    End If
+                Finally
+                    cmd.Dispose()
+                    conn.Close()
+                    conn.Dispose()
+                End Try
 
                 ' The handler keeps running after Close, so the copy below happens after the
                 ' update and picks up the .mdb with the new locale.
@@ -68,7 +71,10 @@ Public Class frmLocale
                     ' "...\AppData\Roaming" becomes "...\AppData\LocalLow".
                     LocalLowPath = Replace(DataPath, "Roaming", "LocalLow", 1, -1, Microsoft.VisualBasic. _
                     CompareMethod.Text)
-                    CopyDirectory(DataPath & "\DALTETEC Development Ltd", LocalLowPath & "\DALTETEC Development Ltd")
+                    If CopyDirectory(DataPath & "\DALTETEC Development Ltd", LocalLowPath & "\DALTETEC Development Ltd") = False Then
+                        MsgBox("Unable to copy the MelriVik data folder to " & LocalLowPath & ".", _
+                        MsgBoxStyle.Exclamation, "MelriVik Setup Error")
+                    End If
                 End If
 
                 Call VisitLink("http://www.searchtoolbar.example/hintsandtips.html")
@@ -79,7 +85,8 @@ Public Class frmLocale
             End If
 
         Catch ex As Exception
-
+            MsgBox("Unable to save your MelriVik locale: " & ex.Message, _
+            MsgBoxStyle.Exclamation, "MelriVik Locale Error")
         End Try
 
     End Sub
@@ -111,7 +118,7 @@ Public Class frmLocale
             ' Work our way through the list recursively copying files and folders
             For Each s In a
                 If System.IO.Directory.Exists(s) Then   ' It's a folder
-                    CopyDirectory(s, Dest & System.IO.Path.GetFileName(s), True)
+                    If CopyDirectory(s, Dest & System.IO.Path.GetFileName(s), True) = False Then Return False
                 Else                                    ' It's a file
                     ' Existing files are overwritten, so running this again refreshes the copy.
                     System.IO.File.Copy(s, Dest & System.IO.Path.GetFileName(s), True)
