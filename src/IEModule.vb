@@ -220,7 +220,7 @@ Public Class IEModule
                 .Dispose()
                 If drProviders.HasRows = True Then
                     Do While drProviders.Read
-                        If IsNothing(drProviders.GetDateTime(0)) = False Then
+                        If IsDBNull(drProviders.GetValue(0)) = False Then
                             dtmDate = _
                             drProviders.GetDateTime(0).ToString
                         Else
@@ -251,7 +251,7 @@ Public Class IEModule
                             ' compares against.
                             strSQL = "UPDATE tblMelriVikOptions" _
                             & " SET ProviderListLastUpdated=#" _
-                            & Format(Now, "dd MMM yyyy") _
+                            & Now.ToString("dd MMM yyyy", Globalization.CultureInfo.InvariantCulture) _
                             & "#"
                             cmProviders = New OleDbCommand
                             With cmProviders
@@ -292,9 +292,9 @@ Public Class IEModule
                                             Do While drProviders.Read
                                                 If drProviders.GetInt32(0) > 0 Then
                                                     ' An existing provider, matched by name, has its
-                                                    ' details refreshed. Its position, selection and
-                                                    ' icon ID are kept, and its image file is not
-                                                    ' rewritten.
+                                                    ' details refreshed and its image saved under the
+                                                    ' name it now has. Its position, selection and
+                                                    ' icon ID are kept.
                                                     Dim cmUpdateProviders As New OleDbCommand
                                                     strSQL = "UPDATE tblSearchProviders" _
                                                     & " SET ProviderURL=?" _
@@ -321,6 +321,7 @@ Public Class IEModule
                                                         .ExecuteNonQuery()
                                                         .Dispose()
                                                     End With
+                                                    SaveProviderImage(ProviderImage, ProviderImageName)
                                                 Else
 
                                                     ' A new provider is placed after all existing ones:
@@ -460,7 +461,7 @@ Public Class IEModule
             End If
             CloseConnection()
         Catch ex As Exception
-
+            CloseConnection()
         End Try
 
     End Sub
@@ -1145,9 +1146,9 @@ Public Class IEModule
         RemoveHandler frmMSearch.btnMelriVikSearch.Click, AddressOf EventAdvMelriVikButton_Clicked
         RemoveHandler frmMSearch.btnProviderUP.Click, AddressOf EventAdvUpButton_Clicked
         RemoveHandler frmMSearch.btnProviderDown.Click, AddressOf EventAdvDownButton_Clicked
-        RemoveHandler frmMSearch.chkToolTip.CheckStateChanged, AddressOf EventToolTip_Clicked
-        RemoveHandler frmMSearch.chkPromptNewProviders.CheckStateChanged, AddressOf EventPromptNewProviders_Clicked
-        RemoveHandler frmMSearch.cmbTopProviders.Leave, AddressOf EventTopXProviders_LostFocus
+        RemoveHandler frmMSearch.chkToolTip.CheckedChanged, AddressOf EventToolTip_Clicked
+        RemoveHandler frmMSearch.chkPromptNewProviders.CheckedChanged, AddressOf EventPromptNewProviders_Clicked
+        RemoveHandler frmMSearch.cmbTopProviders.LostFocus, AddressOf EventTopXProviders_LostFocus
         RemoveHandler frmMSearch.chkAutoCloseForm.CheckStateChanged, AddressOf EventCloseForm_Clicked
         RemoveHandler frmMSearch.txbSearchWord.TextChanged, AddressOf EventSelectedText_Changed
         RemoveHandler frmMSearch.chkAllProviders.Click, AddressOf EventCheckAllProviders_Changed
@@ -1195,9 +1196,13 @@ Public Class IEModule
     End Sub
     Private Sub EventTopXProviders_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        ' State stays at 0, because for this column both branches write TopX.
-        frmMSearch.cmbTopProviders.Text = _
-        MelriVikOptionState(SQLMethod.SQLUpdate, "DisplaySearchProvidersNo", , frmMSearch.cmbTopProviders.Text)
+        ' State stays at 0, because for this column both branches write TopX. An empty box, as
+        ' when the stored count is not in the list, is not a number and saves nothing.
+        Try
+            frmMSearch.cmbTopProviders.Text = _
+            MelriVikOptionState(SQLMethod.SQLUpdate, "DisplaySearchProvidersNo", , frmMSearch.cmbTopProviders.Text)
+        Catch ex As Exception
+        End Try
 
     End Sub
     Private Sub EventCloseForm_Clicked(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -1228,13 +1233,13 @@ Public Class IEModule
                     intSelected = .SelectedItems(0).Index
                 Next
                 ' The first item, or no selection, enables only Down; the last enables only Up;
-                ' any other enables both. The last-item test runs first, so in a one-item list Up
-                ' is enabled.
+                ' any other enables both. The last-item test runs first, so a one-item list takes
+                ' it, and Up stays disabled there, as the item is also the first.
                 If intSelected > 0 And .Items.Count - 1 <> intSelected Then
                     frmMSearch.btnProviderDown.Enabled = True
                     frmMSearch.btnProviderUP.Enabled = True
                 ElseIf .Items.Count - 1 = intSelected Then
-                    frmMSearch.btnProviderUP.Enabled = True
+                    frmMSearch.btnProviderUP.Enabled = intSelected > 0
                     frmMSearch.btnProviderDown.Enabled = False
                 Else
                     frmMSearch.btnProviderUP.Enabled = False

@@ -53,6 +53,7 @@ Public Class MelriVikToolBar
             objButtonClick.RaiseButtonClickEvent(hWnd, 0)
             btnMelriVik.Cursor = Cursors.Default
         Catch ex As Exception
+            btnMelriVik.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -104,6 +105,7 @@ Public Class MelriVikToolBar
             objButtonClick.RaiseButtonClickEvent(hWnd, 2)
             btnMelriVikOptions.Cursor = Cursors.Default
         Catch ex As Exception
+            btnMelriVikOptions.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -122,6 +124,7 @@ Public Class MelriVikToolBar
             objButtonClick.RaiseButtonClickEvent(hWnd, 1)
             btnMelriVikProviders.Cursor = Cursors.Default
         Catch ex As Exception
+            btnMelriVikProviders.Cursor = Cursors.Default
         End Try
     End Sub
 

@@ -12,17 +12,27 @@ Public Class ConnectTests
         "www.webfind.example", "www.imageseek.example", "www.newsdesk.example", "www.videobox.example", "www.lexicon.example",
         "www.codehub.example", "us.openwiki.example", "www.shopmart.example", "www.recipebox.example"}
 
+    ''' <summary>A fresh install has no update date yet; the user's culture has no English month names.</summary>
     <Fact>
     Public Sub FirstConnectInsertsTheProvidersSavesIconsAndListAndLoadsTheImageList()
         Using host As New TestHost
-            host.Execute("UPDATE tblMelriVikOptions SET PromptNewProviders = FALSE")
+            host.Execute("UPDATE tblMelriVikOptions SET PromptNewProviders = FALSE, ProviderListLastUpdated = NULL")
             Dim prompted As Boolean
             host.WhenShown(Function(f) TypeOf f Is frmNewProviders, Sub(f)
                                                                         prompted = True
                                                                         f.Close()
                                                                     End Sub)
-            host.StartBrowser()
+            Dim captions As New List(Of String)
+            host.AnswerMessageBox("OK", captions)
+            Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Try
+                host.StartBrowser()
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
 
+            Assert.Empty(captions)
             Assert.False(prompted)
             Assert.Equal(UnitedStatesWebsites, host.Column("SELECT ProviderWebSite FROM tblSearchProviders ORDER BY ProviderPosition"))
             Assert.Equal({"False"}, host.Column("SELECT DISTINCT ProviderSelected FROM tblSearchProviders"))
@@ -51,7 +61,7 @@ Public Class ConnectTests
                          host.Column("SELECT ProviderPosition || '|' || ProviderSelected || '|' || ProviderIconID || '|' || ProviderURL || '|' || ProviderWebSite || '|' || ProviderImageName FROM tblSearchProviders WHERE ProviderName = 'NewsDesk'"))
             Assert.Equal(9, host.Column("SELECT ProviderName FROM tblSearchProviders").Count)
             Assert.Equal({"9"}, host.Column("SELECT ProviderPosition FROM tblSearchProviders WHERE ProviderName = 'RecipeBox'"))
-            Assert.False(File.Exists(Path.Combine(host.DataFolder, "newsdesk.png")))
+            Assert.True(File.Exists(Path.Combine(host.DataFolder, "newsdesk.png")))
         End Using
     End Sub
 

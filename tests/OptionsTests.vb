@@ -148,6 +148,12 @@ Public Class OptionsTests
 
             host.Browser.Page.Select(0, 8)
             Assert.Equal(4, host.Browser.ShowContextMenu(Drawing.Point.Empty).Items.Count)
+
+            host.Execute("UPDATE tblMelriVikOptions SET DisplaySearchProvidersNo = NULL")
+            window = Options(host, 2)
+            Assert.Equal("", window.cmbTopProviders.Text)
+            TestHost.Raise(window.cmbTopProviders, "OnLostFocus", EventArgs.Empty)
+            Assert.Equal({""}, host.Column("SELECT DisplaySearchProvidersNo FROM tblMelriVikOptions"))
         End Using
     End Sub
 
