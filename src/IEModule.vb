@@ -471,7 +471,6 @@ Public Class IEModule
     ''' folder.
     ''' </summary>
     Private Function SaveProviderImage(ByVal ProviderImage() As Byte, ByVal ProviderImageName As String) As System.Drawing.Image
-        Dim Image As Byte() = ProviderImage
         Dim stFileName As String
         Dim CommonAppData As String
         Dim imgSearchProvider As System.Drawing.Image
@@ -492,13 +491,13 @@ Public Class IEModule
             If Not stFileName.StartsWith(strBaseFolder, StringComparison.OrdinalIgnoreCase) Then
                 Return Nothing
             End If
-            If Not Image Is Nothing Then
+            If Not ProviderImage Is Nothing Then
 
-                Using ms As IO.MemoryStream = New IO.MemoryStream(Image, 0, _
-                Image.Length)
+                Using ms As IO.MemoryStream = New IO.MemoryStream(ProviderImage, 0, _
+                ProviderImage.Length)
 
                     ' Convert byte() to Image
-                    ms.Write(Image, 0, Image.Length)
+                    ms.Write(ProviderImage, 0, ProviderImage.Length)
                     imgSearchProvider = System.Drawing.Image.FromStream(ms, True)
                     imgSearchProvider.Save(stFileName)
                 End Using
@@ -548,8 +547,7 @@ Public Class IEModule
                 ' after the separator must be a command item, or this loop cannot end.
                 While objContextMenu.Count > 1
                     If objContextMenu(objContextMenu.Count - 1).GetType.ToString = "AddinExpress.IE.ADXIEContextMenuCommandItem" Then
-                        Dim intii = objContextMenu(objContextMenu.Count - 1)
-                        objContextMenu.Remove(intii)
+                        objContextMenu.Remove(objContextMenu(objContextMenu.Count - 1))
                     End If
                 End While
                 OpenConnection()
@@ -617,8 +615,7 @@ Public Class IEModule
             objContextMenu.Item(0).Visible = False
             While objContextMenu.Count > 1
                 If objContextMenu(objContextMenu.Count - 1).GetType.ToString = "AddinExpress.IE.ADXIEContextMenuCommandItem" Then
-                    Dim intii = objContextMenu(objContextMenu.Count - 1)
-                    objContextMenu.Remove(intii)
+                    objContextMenu.Remove(objContextMenu(objContextMenu.Count - 1))
                 End If
             End While
         End If
@@ -686,11 +683,9 @@ Public Class IEModule
     ''' LoadURL is True it opens that URL. Returns the URL, or "" when navigation throws. It reads
     ''' strHighlightedText, so callers must set that field first.
     ''' </summary>
-    Private Function SearchSelectedSite(ByVal MenuIndex As Integer, Optional ByVal LoadURL As Boolean = True) As String
+    Private Function SearchSelectedSite(ByVal ProviderID As Integer, Optional ByVal LoadURL As Boolean = True) As String
         Dim SearchWord As String = ""
         Dim strLinkURL As String = ""
-        Dim intProvider As Integer = MenuIndex
-        Dim blnLoadURL As Boolean = LoadURL
 
         Try
             ' Spaces become + for most providers; the provider with ProviderID 7 takes %20
@@ -699,7 +694,7 @@ Public Class IEModule
             Dim strWSQL As String
             strWSQL = "SELECT ProviderID, ProviderURL, MyID" _
             & " FROM tblSearchProviders" _
-            & " WHERE ProviderID = " & intProvider _
+            & " WHERE ProviderID = " & ProviderID _
             & " ORDER BY ProviderPosition ASC"
             OpenConnection()
             If cnProviders.State = ConnectionState.Open Then
@@ -731,7 +726,7 @@ Public Class IEModule
         End Try
 
         Try
-            If blnLoadURL = True Then
+            If LoadURL = True Then
                 ' Navigate flag 1 opens a new window, for IE 6 and earlier, which have no tabs.
                 ' Flag 2048 asks for a new tab.
                 If Me.IEVersion < 7 Then
@@ -955,7 +950,6 @@ Public Class IEModule
 
         End Select
         Try
-            Dim intCheckState As Integer
             OpenConnection()
             If cnProviders.State = ConnectionState.Open Then
                 cmProviders = New OleDbCommand
@@ -968,11 +962,10 @@ Public Class IEModule
                     If SQLMethod = SQLMethod.SQLSelect Then
                         Do While drProviders.Read
                             If OptionField = "DisplaySearchProvidersNo" Then
-                                intCheckState = drProviders.GetInt32(0)
+                                intOptionState = drProviders.GetInt32(0)
                             Else
-                                intCheckState = drProviders.GetBoolean(0)
+                                intOptionState = drProviders.GetBoolean(0)
                             End If
-                            intOptionState = intCheckState
                         Loop
                     Else
                         ' An update is not read back; the requested value is returned as if it
@@ -1000,7 +993,6 @@ Public Class IEModule
     ''' index.
     ''' </summary>
     Private Sub EventAdvUpButton_Clicked(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim myArgs As New System.EventArgs
         Dim lngRow As Integer
         Try
             With frmMSearch.lstvProviders
@@ -1030,8 +1022,7 @@ Public Class IEModule
     ''' ReorderProviders makes the selected providers' positions consecutive before the form uses
     ''' this.
     ''' </summary>
-    Private Sub ChangeProviderListPosition(ByVal Index As Integer, ByVal Move As Integer)
-        Dim intProviderID As Integer = Index
+    Private Sub ChangeProviderListPosition(ByVal ProviderID As Integer, ByVal Move As Integer)
         Dim intProviderPos As Integer
         Dim strSQL As String = ""
         Dim strPredicate As String
@@ -1048,7 +1039,7 @@ Public Class IEModule
                 cmProviders = New OleDbCommand
                 With cmProviders
                     .CommandText = "SELECT ProviderPosition FROM tblSearchProviders WHERE ProviderID = " &
-                    intProviderID
+                    ProviderID
                     .Connection = cnProviders
                     drProviders = .ExecuteReader
                     Do While drProviders.Read
@@ -1062,13 +1053,13 @@ Public Class IEModule
                          & " SET ProviderPosition = " _
                          & intProviderPos + 1 _
                          & " WHERE ProviderID = " _
-                         & intProviderID
+                         & ProviderID
                     Case "UP"
                         strSQL = "UPDATE tblSearchProviders" _
                          & " SET ProviderPosition = " _
                          & intProviderPos - 1 _
                          & " WHERE ProviderID = " _
-                         & intProviderID
+                         & ProviderID
                 End Select
                 cmProviders = New OleDbCommand
                 With cmProviders
@@ -1086,7 +1077,7 @@ Public Class IEModule
                          & " SET ProviderPosition = " _
                          & intProviderPos _
                          & " WHERE ProviderID <> " _
-                         & intProviderID _
+                         & ProviderID _
                          & " AND ProviderPosition =" _
                          & intProviderPos + 1
                     Case "UP"
@@ -1094,7 +1085,7 @@ Public Class IEModule
                          & " SET ProviderPosition = " _
                          & intProviderPos _
                          & " WHERE ProviderID <> " _
-                         & intProviderID _
+                         & ProviderID _
                          & " AND ProviderPosition =" _
                          & intProviderPos - 1
                 End Select
@@ -1114,7 +1105,6 @@ Public Class IEModule
     ''' Mirror of EventAdvUpButton_Clicked, moving one place down.
     ''' </summary>
     Private Sub EventAdvDownButton_Clicked(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim myArgs As New System.EventArgs
         Dim lngRow As Integer
         Try
             With frmMSearch.lstvProviders
@@ -1300,12 +1290,11 @@ Public Class IEModule
         cnProviders.Dispose()
     End Sub
     Private Sub UpdateFormCount(ByVal SQL As String)
-        Dim strSQL As String = SQL
         OpenConnection()
         If cnProviders.State = ConnectionState.Open Then
             cmProviders = New OleDbCommand
             With cmProviders
-                .CommandText = strSQL
+                .CommandText = SQL
                 .Connection = cnProviders
                 .ExecuteNonQuery()
             End With
