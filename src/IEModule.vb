@@ -30,7 +30,7 @@ Public Class IEModule
     Friend WithEvents frmMSearch As frmMultiSearch
     Friend WithEvents frmProviders As frmNewProviders
     Friend strCommonAppData As String = _
-    Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData).ToString
+    Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
     Friend WithEvents imgRetrieveIT As System.Windows.Forms.ImageList
     Friend intClientX As Integer
     Friend intClientY As Integer
@@ -222,7 +222,7 @@ Public Class IEModule
                     Do While drProviders.Read
                         If IsDBNull(drProviders.GetValue(0)) = False Then
                             dtmDate = _
-                            drProviders.GetDateTime(0).ToString
+                            drProviders.GetDateTime(0)
                         Else
                             dtmDate = DateAdd(DateInterval.Day, -1, Now)
                         End If
@@ -429,7 +429,7 @@ Public Class IEModule
 
         Try
             Dim strAppData As String _
-            = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData).ToString
+            = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
             If InStr(strAppData, "Roaming", CompareMethod.Text) > 0 Then
                 strAppData = Replace(strAppData, "Roaming", "LocalLow", , , CompareMethod.Text)
             End If
@@ -447,7 +447,7 @@ Public Class IEModule
             If drProviders.HasRows = True Then
                 ImageProviders.Images.Clear()
                 Do While drProviders.Read
-                    strProviderImage = drProviders.GetString(0).ToString
+                    strProviderImage = drProviders.GetString(0)
                     strImageSource = strAppData & strProviderImage
                     ' Image.FromFile keeps the file open for as long as the image exists, so the
                     ' icon cannot be overwritten while it is in the list.
@@ -475,7 +475,7 @@ Public Class IEModule
         Dim CommonAppData As String
         Dim imgSearchProvider As System.Drawing.Image
 
-        CommonAppData = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData).ToString
+        CommonAppData = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
         If InStr(CommonAppData, "Roaming", CompareMethod.Text) > 0 Then
             CommonAppData = Replace(CommonAppData, "Roaming", "LocalLow", , , CompareMethod.Text)
         End If
@@ -518,7 +518,7 @@ Public Class IEModule
         ' Tabs become spaces, & becomes "and", and CRLF pairs are removed; a lone line feed is
         ' kept. The text goes unencoded into both the caption and the search URL, where a raw &
         ' would act as a query separator.
-        strHighlightedText = Replace(Replace(Replace(Trim(GetHighlightedText.ToString), vbTab, " ", , , CompareMethod.Text), "&", "and", , , CompareMethod.Text), vbNewLine, "")
+        strHighlightedText = Replace(Replace(Replace(Trim(GetHighlightedText), vbTab, " ", , , CompareMethod.Text), "&", "and", , , CompareMethod.Text), vbNewLine, "")
         ' Captions show at most 25 characters, plus "..." when cut. A 40-character selection shows
         ' its first 25 characters and then "...".
         strDisplayText = Left(strHighlightedText, 25)
@@ -570,7 +570,7 @@ Public Class IEModule
                                 .Caption = StrCaption & " " & drProviders.GetValue(2).ToString
                                 .ImageList = imgRetrieveIT
                                 .Image = imgRetrieveIT.Images.IndexOfKey( _
-                                drProviders.GetString(1).ToString)
+                                drProviders.GetString(1))
                                 .Visible = True
                             End With
 
@@ -662,13 +662,13 @@ Public Class IEModule
                 If IsNothing(drProviders) = False Then
                     Do While drProviders.Read
                         With frmMSearch.lstvProviders
-                            .Items.Add(strSearch & drProviders.GetString(1).ToString)
+                            .Items.Add(strSearch & drProviders.GetString(1))
                             ' Sub-item 1 holds the ProviderID. The move buttons and the search
                             ' button read it back from there.
                             .Items(lngProviderIndex).SubItems.Add(drProviders.GetInt32(4))
                             .Items(lngProviderIndex).ImageIndex = _
                             frmMSearch.imgRetrieveIT.Images.IndexOfKey( _
-                            drProviders.GetString(5).ToString)
+                            drProviders.GetString(5))
                             lngProviderIndex = lngProviderIndex + 1
                         End With
                     Loop
@@ -1000,8 +1000,8 @@ Public Class IEModule
                 Dim strProvider As String
                 Dim intProviderID As Integer
                 Dim intImageIndex As Integer
-                strProvider = .Items(lngRow).Text.ToString
-                intProviderID = .Items(lngRow).SubItems.Item(1).Text.ToString
+                strProvider = .Items(lngRow).Text
+                intProviderID = .Items(lngRow).SubItems.Item(1).Text
                 If strProvider IsNot Nothing Then
                     ChangeProviderListPosition(intProviderID, -1)
                     intImageIndex = .Items(lngRow).ImageIndex
@@ -1112,8 +1112,8 @@ Public Class IEModule
                 Dim strProvider As String
                 Dim intProviderID As Integer
                 Dim intImageIndex As Integer
-                strProvider = .Items(lngRow).Text.ToString
-                intProviderID = .Items(lngRow).SubItems.Item(1).Text.ToString
+                strProvider = .Items(lngRow).Text
+                intProviderID = .Items(lngRow).SubItems.Item(1).Text
                 If strProvider IsNot Nothing Then
                     ChangeProviderListPosition(intProviderID, 1)
                     intImageIndex = .Items(lngRow).ImageIndex
@@ -1270,7 +1270,7 @@ Public Class IEModule
             lstvProvider = frmMSearch.lstvProviders
             With frmMSearch
                 For x As Integer = 0 To lstvProvider.CheckedItems.Count - 1
-                    intProvider = lstvProvider.CheckedItems(x).SubItems(1).Text.ToString
+                    intProvider = lstvProvider.CheckedItems(x).SubItems(1).Text
                     strLinkURL = SearchSelectedSite(intProvider)
                 Next
                 If MelriVikOptionState(SQLMethod.SQLSelect, "CloseForm") = -1 Then
@@ -1465,7 +1465,7 @@ Public Class IEModule
                         ' receive the same position.
                         .CommandText = "UPDATE tblSearchProviders SET ProviderPosition=" & intCount _
                         & " WHERE ProviderWebSite=?"
-                        .Parameters.AddWithValue("@ProviderWebSite", drProviders.GetString(0).ToString)
+                        .Parameters.AddWithValue("@ProviderWebSite", drProviders.GetString(0))
                         .Connection = cnProviders
                         .ExecuteNonQuery()
                         .Dispose()

@@ -5,7 +5,7 @@ Public Class frmLocale
 
             Dim DataPath As String
             DataPath = System.Environment.GetFolderPath( _
-                        Environment.SpecialFolder.ApplicationData).ToString
+                        Environment.SpecialFolder.ApplicationData)
 
             Dim conn As New OleDb.OleDbConnection
             Dim cmd As New OleDb.OleDbCommand

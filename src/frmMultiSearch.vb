@@ -60,7 +60,7 @@ Public Class frmMultiSearch
         ' Only Checked turns tips on. Unchecked, or Indeterminate if it ever occurs, deactivates
         ' the whole ToolTip component, silencing every text set on it, including those assigned
         ' later on hover.
-        Select Case CType(chkToolTip.CheckState, CheckState)
+        Select Case chkToolTip.CheckState
             Case CheckState.Checked
                 Me.ttMelriVik.Active = True
             Case Else
