@@ -923,8 +923,8 @@ Public Class IEModule
             Case SQLMethod.SQLSelect
                 strSQL = "SELECT " & OptionField & " FROM tblMelriVikOptions"
             Case SQLMethod.SQLUpdate
-                ' State follows CheckState: 1 is Checked and 0 is Unchecked.
-                If State = 1 Then
+                ' State is the CheckState of the option's check box.
+                If State = CheckState.Checked Then
                     If OptionField = "DisplaySearchProvidersNo" Then
 
                         strSQL = "UPDATE tblMelriVikOptions" _
@@ -935,7 +935,7 @@ Public Class IEModule
                         & " SET " & OptionField _
                         & "=True"
                     End If
-                ElseIf State = 0 Then
+                ElseIf State = CheckState.Unchecked Then
                     If OptionField = "DisplaySearchProvidersNo" Then
 
                         strSQL = "UPDATE tblMelriVikOptions" _
@@ -972,7 +972,7 @@ Public Class IEModule
                         ' were stored.
                         If OptionField = "DisplaySearchProvidersNo" Then
                             intOptionState = TopX
-                        ElseIf State = 1 Then
+                        ElseIf State = CheckState.Checked Then
                             intOptionState = -1
                         Else
                             intOptionState = 0
