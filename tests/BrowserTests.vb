@@ -1,6 +1,6 @@
 Imports IEHost
 
-''' <summary>Jobs 2, 4, 5 and 6: registration, the toolbar, the context menu and provider search, through the browser stand-in.</summary>
+''' <summary>Registration, the toolbar, the context menu and provider search, through the browser stand-in.</summary>
 <Collection("MelriVik")>
 Public Class BrowserTests
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 3 and 13: the daily provider update on connect, and the connection on disconnect.</summary>
+''' <summary>The daily provider update on connect, and the connection on disconnect.</summary>
 <Collection("MelriVik")>
 Public Class ConnectTests
 

@@ -1,6 +1,6 @@
 Imports IEHost
 
-''' <summary>Jobs 7 to 12: the options window, opened through IEModule as the browser stand-in joins it.</summary>
+''' <summary>The options window, opened through IEModule as the browser stand-in joins it.</summary>
 <Collection("MelriVik")>
 Public Class OptionsTests
 

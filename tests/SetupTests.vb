@@ -1,6 +1,6 @@
 Imports System.Configuration.Install
 
-''' <summary>Job 1: the setup's installer class shows frmLocale, which stores the confirmed locale.</summary>
+''' <summary>The setup's installer class shows frmLocale, which stores the confirmed locale.</summary>
 <Collection("MelriVik")>
 Public Class SetupTests
 
