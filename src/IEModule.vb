@@ -1260,7 +1260,6 @@ Public Class IEModule
     End Sub
     Private Sub EventAdvMelriVikButton_Clicked(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Dim strLinkURL As String
         Dim intProvider As Integer
         Try
             ' SearchSelectedSite reads strHighlightedText, so the text box value is copied there
@@ -1271,7 +1270,7 @@ Public Class IEModule
             With frmMSearch
                 For x As Integer = 0 To lstvProvider.CheckedItems.Count - 1
                     intProvider = lstvProvider.CheckedItems(x).SubItems(1).Text
-                    strLinkURL = SearchSelectedSite(intProvider)
+                    SearchSelectedSite(intProvider)
                 Next
                 If MelriVikOptionState(SQLMethod.SQLSelect, "CloseForm") = -1 Then
                     .Close()
