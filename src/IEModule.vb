@@ -292,8 +292,7 @@ Public Class IEModule
                                             Do While drProviders.Read
                                                 If drProviders.GetInt32(0) > 0 Then
                                                     ' An existing provider, matched by name, has its
-                                                    ' details refreshed and its image saved under the
-                                                    ' name it now has. Its position, selection and
+                                                    ' details refreshed. Its position, selection and
                                                     ' icon ID are kept.
                                                     Dim cmUpdateProviders As New OleDbCommand
                                                     strSQL = "UPDATE tblSearchProviders" _
@@ -321,7 +320,6 @@ Public Class IEModule
                                                         .ExecuteNonQuery()
                                                         .Dispose()
                                                     End With
-                                                    SaveProviderImage(ProviderImage, ProviderImageName)
                                                 Else
 
                                                     ' A new provider is placed after all existing ones:
@@ -386,8 +384,10 @@ Public Class IEModule
                                                         .ExecuteNonQuery()
                                                         .Dispose()
                                                     End With
-                                                    SaveProviderImage(ProviderImage, ProviderImageName)
                                                 End If
+                                                ' Existing or new, the provider's image is saved
+                                                ' under the name the service sends.
+                                                SaveProviderImage(ProviderImage, ProviderImageName)
                                             Loop
                                         End If
                                     End With
@@ -459,8 +459,8 @@ Public Class IEModule
                 Dim newImage As Image = System.Drawing.Image.FromFile(strImageSource)
                 ImageProviders.Images.Add(strProviderImage, newImage)
             End If
-            CloseConnection()
         Catch ex As Exception
+        Finally
             CloseConnection()
         End Try
 
