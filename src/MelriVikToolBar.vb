@@ -51,8 +51,8 @@ Public Class MelriVikToolBar
             ' The second argument tells the launcher which button was pressed: 0 here, 1 for
             ' Manage Providers, 2 for User Options.
             objButtonClick.RaiseButtonClickEvent(hWnd, 0)
-            btnMelriVik.Cursor = Cursors.Default
         Catch ex As Exception
+        Finally
             btnMelriVik.Cursor = Cursors.Default
         End Try
     End Sub
@@ -103,8 +103,8 @@ Public Class MelriVikToolBar
             btnMelriVikOptions.Cursor = Cursors.WaitCursor
             Dim hWnd As Integer = IEApp.HWND
             objButtonClick.RaiseButtonClickEvent(hWnd, 2)
-            btnMelriVikOptions.Cursor = Cursors.Default
         Catch ex As Exception
+        Finally
             btnMelriVikOptions.Cursor = Cursors.Default
         End Try
     End Sub
@@ -122,8 +122,8 @@ Public Class MelriVikToolBar
             btnMelriVikProviders.Cursor = Cursors.WaitCursor
             Dim hWnd As Integer = IEApp.HWND
             objButtonClick.RaiseButtonClickEvent(hWnd, 1)
-            btnMelriVikProviders.Cursor = Cursors.Default
         Catch ex As Exception
+        Finally
             btnMelriVikProviders.Cursor = Cursors.Default
         End Try
     End Sub
